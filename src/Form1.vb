@@ -22,7 +22,7 @@ Public Class Form1
         Timer1.Enabled = False
 
         TextBox1.Text = Now
-        broadcast.Send(senddata, senddata.Length, "255.255.255.255", 11001)
+        broadcast.Send(senddata, senddata.Length, My.Settings.BroadcastAddress, 11001)
         Timer1.Enabled = True
 
     End Sub
