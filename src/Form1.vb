@@ -22,12 +22,17 @@ Public Class Form1
         Timer1.Enabled = False
 
         TextBox1.Text = Now
-        broadcast.Send(senddata, senddata.Length, My.Settings.BroadcastAddress, 11001)
+        ' A send that fails (network down or unreachable, unknown address) is skipped; the next tick tries again.
+        Try
+            broadcast.Send(senddata, senddata.Length, My.Settings.BroadcastAddress, 11001)
+        Catch ex As SocketException
+        End Try
         Timer1.Enabled = True
 
     End Sub
 
     Private Sub Form1_FormClosed(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles MyBase.FormClosed
         Timer1.Enabled = False
+        broadcast.Close()
     End Sub
 End Class

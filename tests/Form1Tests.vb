@@ -39,4 +39,22 @@ Public Class Form1Tests
             Assert.Null(Receive(listener, 3, remote))
         End Using
     End Sub
+
+    <Fact>
+    Public Sub GoesOnSendingAfterASendFails()
+        ' A 64-character label is no host name: the send fails with a SocketException before any resolver is asked.
+        Global.BROADCAST_SEND.My.MySettings.Default("BroadcastAddress") = New String("a"c, 64)
+
+        Using listener As New UdpClient(New IPEndPoint(IPAddress.Loopback, 11001))
+            Dim form As Global.BROADCAST_SEND.Form1 = Global.BROADCAST_SEND.My.MyProject.Forms.Form1
+            Dim remote As IPEndPoint = Nothing
+            form.Show()
+            Assert.Null(Receive(listener, 2, remote))
+            Assert.NotEqual("", form.TextBox1.Text)
+
+            Global.BROADCAST_SEND.My.MySettings.Default("BroadcastAddress") = "127.0.0.1"
+            Assert.Equal(Encoding.ASCII.GetBytes(Dns.GetHostName), Receive(listener, 3, remote))
+            form.Close()
+        End Using
+    End Sub
 End Class
