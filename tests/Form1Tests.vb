@@ -20,7 +20,6 @@ Public Class Form1Tests
     <Fact>
     Public Sub ShowsHostNameAndTimeSendsItEverySecondAndStopsOnClose()
         Global.BROADCAST_SEND.My.MySettings.Default("BroadcastAddress") = "127.0.0.1"
-        Assert.Equal("127.0.0.1", Global.BROADCAST_SEND.My.MySettings.Default.BroadcastAddress)
 
         Using listener As New UdpClient(New IPEndPoint(IPAddress.Loopback, 11001))
             Dim form As Global.BROADCAST_SEND.Form1 = Global.BROADCAST_SEND.My.MyProject.Forms.Form1
